@@ -186,7 +186,7 @@ Partial Public Class mFrmMT1226
         subTANTO_Get(False)
         ' The staff number is shown in header slot 8, which is paired with the "担当者:" label in
         ' slot 7.
-        CntHP.mcntHP_NAME(8) = CStr(glngIni担当者)
+        CntHP.mcntHP_NAME(8) = Format(glngIni担当者, "000000")
         ' Keeps asking until header slot 8 holds a number above zero. A zero or negative staff
         ' number never lets the screen go on. CLng throws if the slot text is not numeric.
         Do Until CLng(CntHP.mcntHP_NAME(8)) > 0

@@ -1,0 +1,95 @@
+Imports System.Reflection
+Imports System.Threading
+
+'=============================================================================
+'   テスト用 : Sub Main を別スレッドで起動し、画面を操作する
+'=============================================================================
+Friend Class 画面
+    Implements IDisposable
+
+    Public ReadOnly Form As Form
+    Private ReadOnly mthMain As Thread
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Public Sub New()
+        mthMain = New Thread(AddressOf MT1226.modMT1226.Main)
+        mthMain.SetApartmentState(ApartmentState.STA)
+        mthMain.Start()
+        Form = 待つ(Function() 開いている画面("mFrmMT1226"))
+        待つ(Function() Ui(Function() CStr(部品(Of Object)("CntHP").mcntHP_NAME(9)) <> ""))
+    End Sub
+
+    '条件が満たされるまで待つ（10 秒）
+    Public Shared Function 待つ(Of T)(ByVal fnc As Func(Of T)) As T
+        Dim dtmEnd As Date = Now.AddSeconds(10)
+        Do
+            Dim objValue As T = fnc()
+            If objValue IsNot Nothing AndAlso Not objValue.Equals(False) Then Return objValue
+            If Now > dtmEnd Then Throw New TimeoutException()
+            Thread.Sleep(50)
+        Loop
+    End Function
+
+    Public Shared Function 開いている画面(ByVal strType As String) As Form
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If frm.GetType().Name = strType AndAlso frm.Visible Then Return frm
+        Next
+        Return Nothing
+    End Function
+
+    Public Function Ui(Of T)(ByVal fnc As Func(Of T)) As T
+        Return CType(Form.Invoke(fnc), T)
+    End Function
+
+    Public Sub Ui(ByVal act As Action)
+        Form.Invoke(act)
+    End Sub
+
+    'モーダル画面を開く操作（戻りを待たない）
+    Public Sub 非同期(ByVal act As Action)
+        Form.BeginInvoke(act)
+    End Sub
+
+    '画面の Private メンバー
+    Public Function 部品(Of T)(ByVal strName As String, Optional ByVal obj As Object = Nothing) As T
+        obj = If(obj, Form)
+        Dim pi As PropertyInfo = obj.GetType().GetProperty(strName, Flags)
+        If pi IsNot Nothing Then Return CType(pi.GetValue(obj), T)
+        Return CType(obj.GetType().GetField(strName, Flags).GetValue(obj), T)
+    End Function
+
+    Public Function 文字(ByVal strName As String) As String
+        Return Ui(Function() 部品(Of Control)(strName).Text)
+    End Function
+
+    'キー押下（KeyPreview の画面へ）
+    Public Sub キー(ByVal key As Keys, Optional ByVal frm As Form = Nothing)
+        frm = If(frm, Form)
+        GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(frm, {New KeyEventArgs(key)})
+    End Sub
+
+    '項目に入力して Enter
+    Public Sub 入力(ByVal strName As String, ByVal strText As String)
+        Dim txt As TextBox = 部品(Of TextBox)(strName)
+        txt.Focus()
+        txt.Text = strText
+        GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(txt, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    'メッセージボックスの文を返し、ボタンを押す
+    Public Function メッセージ(Optional ByVal strButton As String = "OK") As String
+        Dim frm As Form = 待つ(Function() 開いている画面("MessageBoxForm"))
+        Return Ui(Function()
+                      Dim strText As String = CStr(frm.GetType().GetField("msgbox_text", Flags).GetValue(frm))
+                      frm.Controls.OfType(Of Button).First(Function(btn) btn.Text = strButton).PerformClick()
+                      Return strText
+                  End Function)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If 開いている画面("MessageBoxForm") IsNot Nothing Then メッセージ()
+        Ui(Sub() Form.Close())
+        mthMain.Join(10000)
+    End Sub
+
+End Class
