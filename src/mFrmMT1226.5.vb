@@ -705,7 +705,7 @@ Partial Public Class mFrmMT1226
       Me.txtフラグ２.Text = Format(.mudtLBCNT(ii).mintLFLG2, "#0")
       Me.txtフラグ３.Text = Format(.mudtLBCNT(ii).mintLFLG3, "#0")
 
-      Me.txt０.Text = .mudtLBCNT(ii).mstrFUGO1
+      Me.txt０.Text = .mudtLBCNT(ii).mstrFUGO0
       Me.txt１.Text = .mudtLBCNT(ii).mstrFUGO1
       Me.txt２.Text = .mudtLBCNT(ii).mstrFUGO2
       Me.txt３.Text = .mudtLBCNT(ii).mstrFUGO3

@@ -12,10 +12,11 @@ Friend Class 画面
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     Public Sub New()
+        Dim lst前 As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         mthMain = New Thread(AddressOf MT1226.modMT1226.Main)
         mthMain.SetApartmentState(ApartmentState.STA)
         mthMain.Start()
-        Form = 待つ(Function() 開いている画面("mFrmMT1226"))
+        Form = 待つ(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(frm) frm.GetType().Name = "mFrmMT1226" AndAlso Not lst前.Contains(frm)))
         待つ(Function() Ui(Function() CStr(部品(Of Object)("CntHP").mcntHP_NAME(9)) <> ""))
     End Sub
 
@@ -25,9 +26,13 @@ Friend Class 画面
         Do
             Dim objValue As T = fnc()
             If objValue IsNot Nothing AndAlso Not objValue.Equals(False) Then Return objValue
-            If Now > dtmEnd Then Throw New TimeoutException()
+            If Now > dtmEnd Then Throw New TimeoutException(画面一覧())
             Thread.Sleep(50)
         Loop
+    End Function
+
+    Private Shared Function 画面一覧() As String
+        Return String.Join(";", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & ":" & f.Visible & ":" & f.Text & ":" & CStr(f.GetType().GetField("msgbox_text", Flags)?.GetValue(f))))
     End Function
 
     Public Shared Function 開いている画面(ByVal strType As String) As Form
@@ -37,12 +42,18 @@ Friend Class 画面
         Return Nothing
     End Function
 
+    '画面のスレッドで実行（10 秒で打ち切り）
     Public Function Ui(Of T)(ByVal fnc As Func(Of T)) As T
-        Return CType(Form.Invoke(fnc), T)
+        Dim ar As IAsyncResult = Form.BeginInvoke(fnc)
+        If Not ar.AsyncWaitHandle.WaitOne(10000) Then Throw New TimeoutException(画面一覧())
+        Return CType(Form.EndInvoke(ar), T)
     End Function
 
     Public Sub Ui(ByVal act As Action)
-        Form.Invoke(act)
+        Ui(Function()
+               act()
+               Return True
+           End Function)
     End Sub
 
     'モーダル画面を開く操作（戻りを待たない）
@@ -62,6 +73,17 @@ Friend Class 画面
         Return Ui(Function() 部品(Of Control)(strName).Text)
     End Function
 
+    'ダイアログの後の値（期待値になるまで待ち、最後の値を返す）
+    Public Function 後(Of T)(ByVal fnc As Func(Of T), ByVal objExpected As T) As T
+        Dim objValue As T
+        Dim dtmEnd As Date = Now.AddSeconds(10)
+        Do
+            objValue = Ui(fnc)
+            If Equals(objValue, objExpected) OrElse Now > dtmEnd Then Return objValue
+            Thread.Sleep(50)
+        Loop
+    End Function
+
     'キー押下（KeyPreview の画面へ）
     Public Sub キー(ByVal key As Keys, Optional ByVal frm As Form = Nothing)
         frm = If(frm, Form)
@@ -74,6 +96,12 @@ Friend Class 画面
         txt.Focus()
         txt.Text = strText
         GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(txt, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    '未登録のコードを入れて新規にする（他の項目へ移れるように）
+    Public Sub 新規コード(ByVal intCd As Integer)
+        DB.実行("DELETE FROM LBCNT WHERE CD = @P0", intCd)
+        Ui(Sub() 入力("txtラベルコード", CStr(intCd)))
     End Sub
 
     'メッセージボックスの文を返し、ボタンを押す
@@ -89,7 +117,7 @@ Friend Class 画面
     Public Sub Dispose() Implements IDisposable.Dispose
         If 開いている画面("MessageBoxForm") IsNot Nothing Then メッセージ()
         Ui(Sub() Form.Close())
-        mthMain.Join(10000)
+        If Not mthMain.Join(10000) Then Throw New TimeoutException("画面が閉じない")
     End Sub
 
 End Class

@@ -1,0 +1,80 @@
+Public Class 登録Tests
+
+    <Fact>
+    Public Sub 新規_未登録コードに見出しと明細を入れて実行すると全行を登録する()
+        Using g As New 画面
+            DB.実行("DELETE FROM LBCNT WHERE CD = 11")
+            g.Ui(Sub() g.入力("txtラベルコード", "11"))
+            Assert.Equal("新規処理", g.文字("lbl処理区分"))
+            Assert.Equal("1020", g.文字("txt基準位"))
+
+            Dim grid As Object = g.部品(Of Object)("mrsLBCNT")
+            g.Ui(Sub()
+                     g.部品(Of Control)("txtラベル名称").Text = "新しいラベル"
+                     g.部品(Of Control)("txt０").Text = "Z"
+                     grid(0, "LFILDNO").Value = "1" : grid(0, "LMOJI").Value = "3" : grid(0, "LDATA").Value = "BBBB"
+                     grid(1, "LFILDNO").Value = "2" : grid(1, "LTATE").Value = "40" : grid(1, "LDATA").Value = "SSSSSS"
+                 End Sub)
+            Assert.Equal(3, g.Ui(Function() CInt(grid.MaxMRows)))
+            g.非同期(Sub() g.キー(Keys.F12))
+            Assert.Contains("新規登録処理", g.メッセージ("Yes"))
+
+            Assert.Equal("ラベルコード : 11 を新規登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 11 を新規登録しました。"))
+            Assert.Equal("1:3:BBBB:Z:新しいラベル,2:0:SSSSSS:Z:新しいラベル",
+                         DB.読む("SELECT LFILDNO || ':' || LMOJI || ':' || LDATA || ':' || FUGO0 || ':' || NM FROM LBCNT WHERE CD = 11 ORDER BY LFILDNO"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub 照会_登録済みコードは見出しと全明細を表示しフリーから変更になる()
+        Using g As New 画面
+            DB.ラベル登録(12, "AAA", "BBB")
+            g.Ui(Sub() g.入力("txtラベルコード", "12"))
+
+            Dim grid As Object = g.部品(Of Object)("mrsLBCNT")
+            Assert.Equal("変更処理", g.文字("lbl処理区分"))
+            Assert.Equal("ラベル12", g.文字("txtラベル名称"))
+            Assert.Equal("A", g.文字("txt０"))
+            Assert.Equal("1:AAA,2:BBB", g.Ui(Function() grid(0, "LFILDNO").Text & ":" & grid(0, "LDATA").Text & "," &
+                                                       grid(1, "LFILDNO").Text & ":" & grid(1, "LDATA").Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub 変更_見出しと明細を直し行を足して実行すると更新と追加をする()
+        Using g As New 画面
+            DB.ラベル登録(12, "AAA", "BBB")
+            g.Ui(Sub() g.入力("txtラベルコード", "12"))
+
+            Dim grid As Object = g.部品(Of Object)("mrsLBCNT")
+            g.Ui(Sub()
+                     g.部品(Of Control)("txtラベル名称").Text = "変更後"
+                     grid(1, "LDATA").Value = "CCC"
+                     grid(2, "LFILDNO").Value = "3" : grid(2, "LDATA").Value = "DDD"
+                 End Sub)
+            g.非同期(Sub() g.キー(Keys.F12))
+            Assert.Contains("変更登録処理", g.メッセージ("Yes"))
+
+            Assert.Equal("ラベルコード : 12 を変更登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 12 を変更登録しました。"))
+            Assert.Equal("1:変更後:AAA,2:変更後:CCC,3:変更後:DDD",
+                         DB.読む("SELECT LFILDNO || ':' || NM || ':' || LDATA FROM LBCNT WHERE CD = 12 ORDER BY LFILDNO"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub 削除_F8でコードを入れて実行すると全フィールドを消す()
+        Using g As New 画面
+            DB.ラベル登録(13, "AAA", "BBB")
+            g.Ui(Sub() g.キー(Keys.F8))
+            g.Ui(Sub() g.入力("txtラベルコード", "13"))
+            Assert.Equal("削除処理", g.文字("lbl処理区分"))
+
+            g.非同期(Sub() g.キー(Keys.F12))
+            Assert.Contains("削除処理", g.メッセージ("Yes"))
+
+            Assert.Equal("ラベルコード : 13 を削除しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 13 を削除しました。"))
+            Assert.Equal("0", DB.読む("SELECT COUNT(*) FROM LBCNT WHERE CD = 13"))
+        End Using
+    End Sub
+
+End Class
