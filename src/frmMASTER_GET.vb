@@ -47,6 +47,10 @@ Namespace Global.frmMASTER
             Controls.Add(lblガイド)
         End Sub
 
+        Public Shadows Function ShowDialog() As DialogResult
+            Return fncダイアログ表示(Me, AddressOf MyBase.ShowDialog)
+        End Function
+
         Private Sub frmMASTER_GET_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
             Dim strSQL As String
 

@@ -25,6 +25,10 @@ Public Class frmPassWord
         Controls.Add(txtPassWord)
     End Sub
 
+    Public Shadows Function ShowDialog() As DialogResult
+        Return fncダイアログ表示(Me, AddressOf MyBase.ShowDialog)
+    End Function
+
     Private Sub frmPassWord_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         mintPassWord = 0
         txtPassWord.Text = ""

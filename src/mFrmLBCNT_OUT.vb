@@ -51,6 +51,10 @@ Namespace Global.frmLBCNT_Out
             Controls.Add(CntFP)
         End Sub
 
+        Public Shadows Function ShowDialog() As DialogResult
+            Return fncダイアログ表示(Me, AddressOf MyBase.ShowDialog)
+        End Function
+
         Private Sub mFrmLBCNT_OUT_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
             Dim intI As Integer
 

@@ -97,6 +97,20 @@ Public Module modMT1226
     End Sub
 
     '=========================================================
+    ' ダイアログのモーダル表示
+    ' 開く時は呼び出し元の項目から、閉じたら呼び出し元の項目へフォーカスを移す
+    ' （Mono は Windows と違い、閉じた後にフォーカスを戻さない）
+    '=========================================================
+    Friend Function fncダイアログ表示(ByVal frmDialog As Form, ByVal fncShow As Func(Of DialogResult)) As DialogResult
+        Dim frmOwner As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm IsNot frmDialog AndAlso frm.Visible)
+        Dim ctlFocus As Control = If(frmOwner Is Nothing, Nothing, frmOwner.ActiveControl)
+
+        If ctlFocus IsNot Nothing Then ctlFocus.Focus()
+        fncダイアログ表示 = fncShow()
+        If ctlFocus IsNot Nothing Then ctlFocus.Focus()
+    End Function
+
+    '=========================================================
     ' データベース接続
     '=========================================================
     Public Function fncDB_Open() As NpgsqlConnection

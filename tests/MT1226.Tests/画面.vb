@@ -15,6 +15,7 @@ Friend Class 画面
         Dim lst前 As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         mthMain = New Thread(AddressOf MT1226.modMT1226.Main)
         mthMain.SetApartmentState(ApartmentState.STA)
+        mthMain.IsBackground = True
         mthMain.Start()
         Form = 待つ(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(frm) frm.GetType().Name = "mFrmMT1226" AndAlso Not lst前.Contains(frm)))
         待つ(Function() Ui(Function() CStr(部品(Of Object)("CntHP").mcntHP_NAME(9)) <> ""))
@@ -85,9 +86,46 @@ Friend Class 画面
     End Function
 
     'キー押下（KeyPreview の画面へ）
-    Public Sub キー(ByVal key As Keys, Optional ByVal frm As Form = Nothing)
-        frm = If(frm, Form)
-        GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(frm, {New KeyEventArgs(key)})
+    Public Sub キー(ByVal key As Keys, Optional ByVal frm As Control = Nothing)
+        GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(If(frm, Form), {New KeyEventArgs(key)})
+    End Sub
+
+    'Shift を押しながらキー
+    Public Sub Shiftキー(ByVal key As Keys)
+        キー(Keys.ShiftKey)
+        キー(key Or Keys.Shift)
+    End Sub
+
+    'ダイアログが開くのを待つ
+    Public Function ダイアログ(ByVal strType As String) As Form
+        Return 待つ(Function() 開いている画面(strType))
+    End Function
+
+    'ダイアログが開いて入力できるまで待つ
+    Public Function 入力待ち(ByVal strType As String) As Form
+        Dim frm As Form = ダイアログ(strType)
+        待つ(Function() Ui(Function() frm.ActiveControl IsNot Nothing AndAlso frm.ActiveControl.Focused))
+        Return frm
+    End Function
+
+    'パスワード画面に入力して Enter
+    Public Sub パスワード(ByVal strPassWord As String)
+        Dim frm As Form = 入力待ち("frmPassWord")
+        Ui(Sub()
+               Dim txt As TextBox = frm.Controls.OfType(Of TextBox).First()
+               txt.Text = strPassWord
+               キー(Keys.Enter, txt)
+           End Sub)
+    End Sub
+
+    '検索画面で一覧のコードを選んで Enter
+    Public Sub 検索選択(ByVal strCd As String)
+        Dim frm As Form = 入力待ち("frmMASTER_GET")
+        Ui(Sub()
+               Dim lvw As ListView = frm.Controls.OfType(Of ListView).First()
+               lvw.Items.Cast(Of ListViewItem).First(Function(itm) itm.Text = strCd).Selected = True
+               キー(Keys.Enter, frm)
+           End Sub)
     End Sub
 
     '項目に入力して Enter
@@ -112,12 +150,18 @@ Friend Class 画面
                       frm.Controls.OfType(Of Button).First(Function(btn) btn.Text = strButton).PerformClick()
                       Return strText
                   End Function)
+        '閉じて呼び出し元の処理が続くまで
+        待つ(Function() Not Application.OpenForms.Cast(Of Form).Contains(frm))
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If 開いている画面("MessageBoxForm") IsNot Nothing Then メッセージ()
+        'ダイアログが閉じきってから閉じる
+        待つ(Function() Application.OpenForms.Cast(Of Form).All(Function(frm) frm Is Form OrElse Not frm.Visible))
         Ui(Sub() Form.Close())
-        If Not mthMain.Join(10000) Then Throw New TimeoutException("画面が閉じない")
+        '閉じたこと（スレッドの終わりは Mono では遅れることがある）
+        待つ(Function() Form.IsDisposed)
+        mthMain.Join(1000)
     End Sub
 
 End Class
