@@ -68,7 +68,19 @@ Public Module modMT1226
         gobjPassWord = New frmPassWord
         gFrmMs_Get = New frmMASTER.frmMASTER_GET
 
+        AddHandler Application.Idle, AddressOf subフォーカス復帰
         Application.Run(New mFrmMT1226)
+    End Sub
+
+    '=========================================================
+    ' ダイアログやメッセージが閉じた後、一番上の画面の項目にフォーカスを戻す
+    ' （Mono はウィンドウマネージャーがないと戻さない）
+    '=========================================================
+    Private Sub subフォーカス復帰(ByVal sender As Object, ByVal e As EventArgs)
+        Dim frmTop As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm.Visible)
+        If frmTop IsNot Nothing AndAlso frmTop.Enabled AndAlso Not frmTop.ContainsFocus AndAlso frmTop.ActiveControl IsNot Nothing Then
+            frmTop.ActiveControl.Focus()
+        End If
     End Sub
 
     '=========================================================

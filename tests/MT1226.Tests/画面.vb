@@ -158,7 +158,7 @@ Friend Class 画面
         If 開いている画面("MessageBoxForm") IsNot Nothing Then メッセージ()
         'ダイアログが閉じきってから閉じる
         待つ(Function() Application.OpenForms.Cast(Of Form).All(Function(frm) frm Is Form OrElse Not frm.Visible))
-        Ui(Sub() Form.Close())
+        If Not Form.IsDisposed Then Ui(Sub() Form.Close())
         '閉じたこと（スレッドの終わりは Mono では遅れることがある）
         待つ(Function() Form.IsDisposed)
         mthMain.Join(1000)
