@@ -207,9 +207,18 @@ Namespace GrapeCity.Win.ElTabelle
             CurrentCell = MyBase.Item(intCol, intRow)
         End Sub
 
+        'LeaveCell の中で行を消すとセルが移るが、その間は LeaveCell を起こさない
+        Private mblnLeaveCell As Boolean
+
         Protected Overrides Sub OnCellLeave(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellLeave(e)
-            RaiseEvent LeaveCell(Me, New MLeaveCellEventArgs)
+            If mblnLeaveCell Then Exit Sub
+            mblnLeaveCell = True
+            Try
+                RaiseEvent LeaveCell(Me, New MLeaveCellEventArgs)
+            Finally
+                mblnLeaveCell = False
+            End Try
         End Sub
     End Class
 

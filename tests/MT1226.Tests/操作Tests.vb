@@ -58,4 +58,27 @@ Public Class 操作Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub 明細の空白行はカーソルが離れると消える()
+        Using g As New 画面
+            g.新規コード(17)
+            Dim grid As Object = g.部品(Of Object)("mrsLBCNT")
+            g.Ui(Sub()
+                     grid(0, "LDATA").Value = "AAA"
+                     For Each strCol In {"LMOJI", "LTATE", "LYOKO", "LKAITEN", "LMOJIKAN", "LTATEBAI", "LYOKOBAI", "LBAR", "LCHECK"}
+                         grid(1, strCol).Value = "0"
+                     Next
+                     grid(1, "LDATA").Value = ""
+                 End Sub)
+            Assert.Equal(3, g.Ui(Function() CInt(grid.MaxMRows)))
+            g.Ui(Sub()
+                     grid.Focus()
+                     grid.CurrentCell = grid.Item(1, 1)
+                     grid.CurrentCell = grid.Item(1, 0)
+                 End Sub)
+            Assert.Equal(2, g.Ui(Function() CInt(grid.MaxMRows)))
+            Assert.Equal("AAA", g.Ui(Function() grid(0, "LDATA").Text))
+        End Using
+    End Sub
+
 End Class
