@@ -77,11 +77,16 @@ Public Module modMT1226
     ' （Mono はウィンドウマネージャーがないと戻さない）
     '=========================================================
     Private Sub subフォーカス復帰(ByVal sender As Object, ByVal e As EventArgs)
-        Dim frmTop As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm.Visible)
+        Dim frmTop As Form = fnc一番上の画面(Nothing)
         If frmTop IsNot Nothing AndAlso frmTop.Enabled AndAlso Not frmTop.ContainsFocus AndAlso frmTop.ActiveControl IsNot Nothing Then
             frmTop.ActiveControl.Focus()
         End If
     End Sub
+
+    '表示中の一番上の画面（frmExcept を除く）
+    Private Function fnc一番上の画面(ByVal frmExcept As Form) As Form
+        Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm IsNot frmExcept AndAlso frm.Visible)
+    End Function
 
     '=========================================================
     ' INI\MT1226.ini 読み込み（キー=値）
@@ -111,10 +116,11 @@ Public Module modMT1226
     '=========================================================
     ' ダイアログのモーダル表示
     ' 開く時は呼び出し元の項目から、閉じたら呼び出し元の項目へフォーカスを移す
-    ' （Mono は Windows と違い、閉じた後にフォーカスを戻さない）
+    ' （Mono は Windows と違い、閉じた後にフォーカスを戻さない。メッセージの後
+    ' すぐ開く時は Idle のフォーカス復帰より先になる）
     '=========================================================
     Friend Function fncダイアログ表示(ByVal frmDialog As Form, ByVal fncShow As Func(Of DialogResult)) As DialogResult
-        Dim frmOwner As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm IsNot frmDialog AndAlso frm.Visible)
+        Dim frmOwner As Form = fnc一番上の画面(frmDialog)
         Dim ctlFocus As Control = If(frmOwner Is Nothing, Nothing, frmOwner.ActiveControl)
 
         If ctlFocus IsNot Nothing Then ctlFocus.Focus()
