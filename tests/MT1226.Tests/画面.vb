@@ -90,6 +90,33 @@ Friend Class 画面
         GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(If(frm, Form), {New KeyEventArgs(key)})
     End Sub
 
+    '本物のキーと同じ道筋で、フォーカスのある項目（明細の編集中はその入力欄）へキーと文字を送る
+    Public Sub 打つ(ParamArray objKeys() As Object)
+        For Each objKey As Object In objKeys
+            If TypeOf objKey Is Keys Then
+                送る(CType(objKey, Keys), Nothing)
+            Else
+                For Each chr As Char In CStr(objKey)
+                    送る(CType(AscW(Char.ToUpper(chr)), Keys), chr)
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Sub 送る(ByVal key As Keys, ByVal chr As Char)
+        Dim msg As Message = Message.Create(フォーカス項目().Handle, &H100, New IntPtr(key), IntPtr.Zero)
+        If フォーカス項目().PreProcessMessage(msg) Then Exit Sub
+        GetType(Control).GetMethod("WndProc", Flags).Invoke(フォーカス項目(), {msg})
+        If chr = Nothing Then Exit Sub
+        GetType(Control).GetMethod("WndProc", Flags).Invoke(フォーカス項目(), {Message.Create(フォーカス項目().Handle, &H102, New IntPtr(AscW(chr)), IntPtr.Zero)})
+    End Sub
+
+    Private Function フォーカス項目() As Control
+        Dim grid As DataGridView = TryCast(Form.ActiveControl, DataGridView)
+        If grid IsNot Nothing AndAlso grid.IsCurrentCellInEditMode Then Return grid.EditingControl
+        Return Form.ActiveControl
+    End Function
+
     'Shift を押しながらキー
     Public Sub Shiftキー(ByVal key As Keys)
         キー(Keys.ShiftKey)

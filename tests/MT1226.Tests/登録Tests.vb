@@ -62,6 +62,44 @@ Public Class 登録Tests
     End Sub
 
     <Fact>
+    Public Sub 明細_キーで入れた行だけを新規で登録し変更で直して足す()
+        Const 列 As String = "LFILDNO || ':' || LMOJI || ':' || LTATE || ':' || LYOKO || ':' || LKAITEN || ':' || LMOJIKAN || ':' || LTATEBAI || ':' || LYOKOBAI || ':' || LBAR || ':' || LCHECK || ':' || LDATA"
+        Using g As New 画面
+            g.新規コード(18)
+            Dim grid As Object = g.部品(Of Object)("mrsLBCNT")
+            g.Ui(Sub()
+                     grid.Focus()
+                     g.打つ(Keys.Tab, "1", Keys.Tab, "10", Keys.Tab, "20", Keys.Tab, "0", Keys.Tab, "1", Keys.Tab, "1", Keys.Tab, "1", Keys.Tab, "0", Keys.Tab, "0", Keys.Tab, "AAA", Keys.Tab)
+                     g.打つ(Keys.Tab, "2", Keys.Enter, "11", Keys.Enter, "21", Keys.Enter, "1", Keys.Enter, "2", Keys.Enter, "2", Keys.Enter, "2", Keys.Enter, "3", Keys.Enter, "1", Keys.Enter, "BBB", Keys.Enter, Keys.Tab)
+                     g.打つ(Keys.Tab, "3", Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, "CCC")
+                 End Sub)
+            Assert.Equal(4, g.Ui(Function() CInt(grid.MaxMRows)))
+            g.非同期(Sub() g.打つ(Keys.F12))
+            Assert.Contains("新規登録処理", g.メッセージ("Yes"))
+            Assert.Equal("ラベルコード : 18 を新規登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 18 を新規登録しました。"))
+            Assert.Equal("1:1:10:20:0:1:1:1:0:0:AAA,2:2:11:21:1:2:2:2:3:1:BBB,3:3:0:0:0:0:0:0:0:0:CCC",
+                         DB.読む("SELECT " & 列 & " FROM LBCNT WHERE CD = 18 ORDER BY LFILDNO"))
+
+            g.Ui(Sub() g.入力("txtラベルコード", "18"))
+            Assert.Equal("1:AAA,2:BBB,3:CCC", g.Ui(Function() String.Join(",", {0, 1, 2}.Select(Function(i) grid(i, "LFILDNO").Text & ":" & grid(i, "LDATA").Text))))
+            g.Ui(Sub()
+                     grid.Focus()
+                     g.打つ(Keys.Down)
+                     For i As Integer = 1 To 10
+                         g.打つ(Keys.Right)
+                     Next
+                     g.打つ("XYZ")
+                     g.打つ(Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, "4", Keys.Tab, "13", Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, "DDD")
+                 End Sub)
+            g.非同期(Sub() g.打つ(Keys.F12))
+            Assert.Contains("変更登録処理", g.メッセージ("Yes"))
+            Assert.Equal("ラベルコード : 18 を変更登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 18 を変更登録しました。"))
+            Assert.Equal("1:1:10:20:0:1:1:1:0:0:AAA,2:2:11:21:1:2:2:2:3:1:XYZ,3:3:0:0:0:0:0:0:0:0:CCC,4:4:13:0:0:0:0:0:0:0:DDD",
+                         DB.読む("SELECT " & 列 & " FROM LBCNT WHERE CD = 18 ORDER BY LFILDNO"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub 削除_F8でコードを入れて実行すると全フィールドを消す()
         Using g As New 画面
             DB.ラベル登録(13, "AAA", "BBB")
