@@ -103,12 +103,15 @@ Friend Class 画面
         Next
     End Sub
 
+    'キーを押すと明細が編集に入ってフォーカスが移るので、文字はその後のフォーカスへ送る
     Private Sub 送る(ByVal key As Keys, ByVal chr As Char)
-        Dim msg As Message = Message.Create(フォーカス項目().Handle, &H100, New IntPtr(key), IntPtr.Zero)
-        If フォーカス項目().PreProcessMessage(msg) Then Exit Sub
-        GetType(Control).GetMethod("WndProc", Flags).Invoke(フォーカス項目(), {msg})
+        Dim ctl As Control = フォーカス項目()
+        Dim msg As Message = Message.Create(ctl.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+        If ctl.PreProcessMessage(msg) Then Exit Sub
+        GetType(Control).GetMethod("WndProc", Flags).Invoke(ctl, {msg})
         If chr = Nothing Then Exit Sub
-        GetType(Control).GetMethod("WndProc", Flags).Invoke(フォーカス項目(), {Message.Create(フォーカス項目().Handle, &H102, New IntPtr(AscW(chr)), IntPtr.Zero)})
+        ctl = フォーカス項目()
+        GetType(Control).GetMethod("WndProc", Flags).Invoke(ctl, {Message.Create(ctl.Handle, &H102, New IntPtr(AscW(chr)), IntPtr.Zero)})
     End Sub
 
     Private Function フォーカス項目() As Control
