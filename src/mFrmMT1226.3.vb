@@ -108,8 +108,9 @@ Partial Public Class mFrmMT1226
             sub画面項目セット処理()
 
         Catch e As Exception
-            ' Any failure from here on is swallowed. mudt項目Data may then be only partly filled.
+            ' mudt項目Data may then be only partly filled, so the failure is shown.
             sr.Close()
+            MsgBox(mstrXml画面定義_File & vbCrLf & e.Message, MsgBoxStyle.OkOnly, "警告")
         End Try
 
     End Sub

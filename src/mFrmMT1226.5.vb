@@ -653,7 +653,7 @@ Partial Public Class mFrmMT1226
       mblnERR_On = False
       Me.txtラベルコード.Enabled = False
       Call subFkey_Function()
-      Me.txtラベルコード.Focus()
+      Me.txtラベル名称.Focus()
 
       CntFP.mcntFPstrMsg = ""
       CntFP.cntsubFP_Disp(5)

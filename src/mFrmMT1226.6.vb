@@ -174,6 +174,7 @@ Partial Public Class mFrmMT1226
                 ' index i. For example, MaxMRows = 4 saves rows 0 to 2, so the upper bound is 2.
                 ' With MaxMRows = 1 the array is not redimensioned and keeps its previous size.
                 ReDim Preserve mudtLBCNT_Taihi_Data(i - 1)
+                mudtLBCNT_Taihi_Data(i - 1) = New Data
 
                 ' A row whose field number is 0 or less still keeps its slot, holding zeros and a
                 ' Nothing LDATA. Non-numeric cell values make CInt throw here.
@@ -251,10 +252,10 @@ Partial Public Class mFrmMT1226
                 ' needed for one real field row.
                 If mrsLBCNT.MaxMRows > 1 Then
                     ' mint新規登録 is the loop counter and also tells fnc新規登録処理 which saved row to
-                    ' write. Only the last row's result remains in blnTouroku and decides the
-                    ' final message.
+                    ' write. A row that fails leaves blnTouroku False for the final message.
+                    blnTouroku = True
                     For mint新規登録 = 0 To UBound(mudtLBCNT_Taihi_Data)
-                        blnTouroku = fnc新規登録処理()
+                        blnTouroku = fnc新規登録処理() And blnTouroku
                     Next
                 Else
                     MsgBox("フィールド番号が登録されていません。" & vbCrLf & vbCrLf, MsgBoxStyle.OkOnly, "警告")
@@ -270,6 +271,7 @@ Partial Public Class mFrmMT1226
         ElseIf mint処理区分 = 2 Then
             mrsLBCNT.AllowUserToAddMRows = True
 
+            blnTouroku = True
             For mint変更登録 = 0 To UBound(mudtLBCNT_Taihi_Data)
                 With gobjLbcnt
                     .mudtLBCNT(0).mintKAISYA = gintIni会社
@@ -279,13 +281,13 @@ Partial Public Class mFrmMT1226
                 End With
 
                 If blnTourokuSonzai = True Then
-                    blnTouroku = fnc変更処理()
+                    blnTouroku = fnc変更処理() And blnTouroku
                 Else
                     ' fnc新規登録処理 reads its row from mint新規登録, so it is pointed at the current
                     ' update index before the call. Field numbers not yet stored are inserted
                     ' instead of updated.
                     mint新規登録 = mint変更登録
-                    blnTouroku = fnc新規登録処理()
+                    blnTouroku = fnc新規登録処理() And blnTouroku
                 End If
 
             Next
@@ -427,12 +429,8 @@ Partial Public Class mFrmMT1226
             .mudtLBCNT(0).mintTNMTNO = gintIni端末
             .mudtLBCNT(0).mstrPGMID = gstrPGMID
 
-            ' The result of this call is not used, and this function returns True whatever it
-            ' yields.
-            .fncラベルコントロール_変更()
+            Return .fncラベルコントロール_変更()
         End With
-
-        Return True
 
     End Function
 
@@ -451,9 +449,7 @@ Partial Public Class mFrmMT1226
             .mudtLBCNT(0).mintCD = mintCd
         End With
 
-        Call gobjLbcnt.fncラベルコントロール_削除()
-
-        Return True
+        Return gobjLbcnt.fncラベルコントロール_削除()
 
     End Function
 #End Region '更新系処理

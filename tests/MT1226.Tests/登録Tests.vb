@@ -22,6 +22,17 @@ Public Class 登録Tests
             Assert.Equal("ラベルコード : 11 を新規登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 11 を新規登録しました。"))
             Assert.Equal("1:3:BBBB:Z:新しいラベル,2:0:SSSSSS:Z:新しいラベル",
                          DB.読む("SELECT LFILDNO || ':' || LMOJI || ':' || LDATA || ':' || FUGO0 || ':' || NM FROM LBCNT WHERE CD = 11 ORDER BY LFILDNO"))
+
+            '途中の行が入らなければ、最後の行が入っても失敗と出す
+            g.新規コード(11)
+            g.Ui(Sub()
+                     grid(0, "LFILDNO").Value = "1" : grid(0, "LDATA").Value = "AAA"
+                     grid(1, "LFILDNO").Value = "2" : grid(1, "LDATA").Value = New String("B"c, 41)
+                     grid(2, "LFILDNO").Value = "3" : grid(2, "LDATA").Value = "CCC"
+                 End Sub)
+            g.非同期(Sub() g.キー(Keys.F12))
+            g.メッセージ("Yes")
+            Assert.Equal("ラベルコード : 11 の登録(削除)に失敗しました。", g.メッセージ())
         End Using
     End Sub
 
@@ -58,6 +69,22 @@ Public Class 登録Tests
             Assert.Equal("ラベルコード : 12 を変更登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 12 を変更登録しました。"))
             Assert.Equal("1:変更後:AAA,2:変更後:CCC,3:変更後:DDD",
                          DB.読む("SELECT LFILDNO || ':' || NM || ':' || LDATA FROM LBCNT WHERE CD = 12 ORDER BY LFILDNO"))
+
+            '番号 0 の行は前の登録の行を持ち込まない
+            DB.ラベル登録(13, "EEE")
+            g.Ui(Sub() g.入力("txtラベルコード", "13"))
+            g.Ui(Sub() grid(0, "LFILDNO").Value = "0")
+            g.非同期(Sub() g.キー(Keys.F12))
+            g.メッセージ("Yes")
+            Assert.Equal("ラベルコード : 13 を変更登録しました。", g.後(Function() CStr(g.部品(Of Object)("CntFP").mcntFPstrMsg), "ラベルコード : 13 を変更登録しました。"))
+            Assert.Equal("EEE", DB.読む("SELECT LDATA FROM LBCNT WHERE CD = 13 AND LFILDNO = 1"))
+
+            '更新できない行があれば失敗と出す
+            g.Ui(Sub() g.入力("txtラベルコード", "12"))
+            g.Ui(Sub() grid(0, "LDATA").Value = New String("X"c, 41))
+            g.非同期(Sub() g.キー(Keys.F12))
+            g.メッセージ("Yes")
+            Assert.Equal("ラベルコード : 12 の登録(削除)に失敗しました。", g.メッセージ())
         End Using
     End Sub
 
