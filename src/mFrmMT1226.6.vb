@@ -204,7 +204,7 @@ Partial Public Class mFrmMT1226
     '************************************************************************************************
     Private Sub sub実行処理()
         Dim blnTourokuSonzai As Boolean
-        Dim blnTouroku As Boolean
+        Dim blnTouroku As Boolean = True
 
         Dim strTorokuMSG As String = ""  '   処理区分不明（プロ異常事態）
         ' When the run check is off, the action runs without asking.
@@ -253,7 +253,6 @@ Partial Public Class mFrmMT1226
                 If mrsLBCNT.MaxMRows > 1 Then
                     ' mint新規登録 is the loop counter and also tells fnc新規登録処理 which saved row to
                     ' write. A row that fails leaves blnTouroku False for the final message.
-                    blnTouroku = True
                     For mint新規登録 = 0 To UBound(mudtLBCNT_Taihi_Data)
                         blnTouroku = fnc新規登録処理() And blnTouroku
                     Next
@@ -271,7 +270,6 @@ Partial Public Class mFrmMT1226
         ElseIf mint処理区分 = 2 Then
             mrsLBCNT.AllowUserToAddMRows = True
 
-            blnTouroku = True
             For mint変更登録 = 0 To UBound(mudtLBCNT_Taihi_Data)
                 With gobjLbcnt
                     .mudtLBCNT(0).mintKAISYA = gintIni会社
