@@ -51,7 +51,7 @@ Namespace Global.frmMASTER
             Return fncダイアログ表示(Me, AddressOf MyBase.ShowDialog)
         End Function
 
-        Private Sub frmMASTER_GET_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        Private Sub frmMASTER_GET_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim strSQL As String
 
             mblnOutFlag = False
@@ -84,7 +84,7 @@ Namespace Global.frmMASTER
                 lvw一覧.Items(0).Selected = True
                 lvw一覧.FocusedItem = lvw一覧.Items(0)
             End If
-            lvw一覧.Focus()
+            ActiveControl = lvw一覧
         End Sub
 
         Private Sub frmMASTER_GET_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

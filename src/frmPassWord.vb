@@ -29,10 +29,10 @@ Public Class frmPassWord
         Return fncダイアログ表示(Me, AddressOf MyBase.ShowDialog)
     End Function
 
-    Private Sub frmPassWord_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub frmPassWord_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         mintPassWord = 0
         txtPassWord.Text = ""
-        txtPassWord.Focus()
+        ActiveControl = txtPassWord
     End Sub
 
     Private Sub txtPassWord_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPassWord.KeyDown

@@ -55,7 +55,7 @@ Namespace Global.frmLBCNT_Out
             Return fncダイアログ表示(Me, AddressOf MyBase.ShowDialog)
         End Function
 
-        Private Sub mFrmLBCNT_OUT_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        Private Sub mFrmLBCNT_OUT_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim intI As Integer
 
             mblnOutFlag = False
@@ -106,7 +106,7 @@ Namespace Global.frmLBCNT_Out
             CntFP.mcntFPcolBColor(F実行) = Color.WhiteSmoke
             CntFP.mcntFPcolFColor(F実行) = Color.DarkGreen
             CntFP.cntsubFP_Disp(1)
-            dgv一覧.Focus()
+            ActiveControl = dgv一覧
         End Sub
 
         Private Sub mFrmLBCNT_OUT_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

@@ -114,10 +114,13 @@ Friend Class 画面
         GetType(Control).GetMethod("WndProc", Flags).Invoke(ctl, {Message.Create(ctl.Handle, &H102, New IntPtr(AscW(chr)), IntPtr.Zero)})
     End Sub
 
+    'フォーカスを持つ項目（Mono では ActiveControl が遅れることがある）
     Private Function フォーカス項目() As Control
-        Dim grid As DataGridView = TryCast(Form.ActiveControl, DataGridView)
-        If grid IsNot Nothing AndAlso grid.IsCurrentCellInEditMode Then Return grid.EditingControl
-        Return Form.ActiveControl
+        Dim ctl As Control = Form
+        Do Until ctl Is Nothing OrElse ctl.Focused
+            ctl = ctl.Controls.Cast(Of Control).FirstOrDefault(Function(ctlChild) ctlChild.ContainsFocus)
+        Loop
+        Return If(ctl, Form.ActiveControl)
     End Function
 
     'Shift を押しながらキー
@@ -175,13 +178,14 @@ Friend Class 画面
     'メッセージボックスの文を返し、ボタンを押す
     Public Function メッセージ(Optional ByVal strButton As String = "OK") As String
         Dim frm As Form = 待つ(Function() 開いている画面("MessageBoxForm"))
-        Return Ui(Function()
-                      Dim strText As String = CStr(frm.GetType().GetField("msgbox_text", Flags).GetValue(frm))
-                      frm.Controls.OfType(Of Button).First(Function(btn) btn.Text = strButton).PerformClick()
-                      Return strText
-                  End Function)
+        Dim strText As String = Ui(Function()
+                                       Dim strMsg As String = CStr(frm.GetType().GetField("msgbox_text", Flags).GetValue(frm))
+                                       frm.Controls.OfType(Of Button).First(Function(btn) btn.Text = strButton).PerformClick()
+                                       Return strMsg
+                                   End Function)
         '閉じて呼び出し元の処理が続くまで
         待つ(Function() Not Application.OpenForms.Cast(Of Form).Contains(frm))
+        Return strText
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -189,9 +193,9 @@ Friend Class 画面
         'ダイアログが閉じきってから閉じる
         待つ(Function() Application.OpenForms.Cast(Of Form).All(Function(frm) frm Is Form OrElse Not frm.Visible))
         If Not Form.IsDisposed Then Ui(Sub() Form.Close())
-        '閉じたこと（スレッドの終わりは Mono では遅れることがある）
+        '閉じたこと。Mono ではメッセージループが終わらずに残ることがあり、残ると次の画面の X のイベントを横取りするので止める
         待つ(Function() Form.IsDisposed)
-        mthMain.Join(1000)
+        If Not mthMain.Join(1000) Then mthMain.Abort()
     End Sub
 
 End Class
