@@ -46,13 +46,13 @@ Partial Public Class mFrmMT1226
         '************************
         '画面項目
         '************************
-        Fkey(1) = True   '終了
-        Fkey(3) = True   'CLEAR
-        Fkey(5) = True   'set
-        Fkey(6) = True   'new
-        Fkey(7) = True   'change
-        Fkey(8) = True   'Delete
-        Fkey(9) = True   'print
+        Fkey(F終了) = True   '終了
+        Fkey(F中止) = True   'CLEAR
+        Fkey(Fフリー) = True   'set
+        Fkey(F新規) = True   'new
+        Fkey(F変更) = True   'change
+        Fkey(F削除) = True   'Delete
+        Fkey(F出力) = True   'print
         Fkey(Fヘルプ) = True   'ヘルプ
         Fkey(F検索) = True   '検索
         ' OK stays off until a label code has been accepted.
@@ -151,7 +151,7 @@ Partial Public Class mFrmMT1226
       Me.txtセン.NnsExitCheck = True
       Me.txtｶｯﾄ動作.NnsExitCheck = True
       Me.txt排出ｶｯﾄ.NnsExitCheck = True
-    ElseIf intI = 1 Or intI = 3 Or intI = F担当 Then
+    ElseIf intI = F終了 Or intI = F中止 Or intI = F担当 Then
       Select Case CInt(Me.ActiveControl.Tag)
         Case 2
           Me.txtラベルコード.NnsExitCheck = False
@@ -211,24 +211,24 @@ Partial Public Class mFrmMT1226
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
 
         Select Case e
-            Case 1    '1.終了
+            Case F終了    '1.終了
                 Me.Close()
-            Case 3    '3.ｸﾘｱー
+            Case F中止    '3.ｸﾘｱー
                 Call sub画面初期化()
-            Case 5    '5.set
+            Case Fフリー    '5.set
                 ' Keys 5 to 8 only switch the mode. The loaded data is left as it is.
-                mint処理区分 = 0
+                mint処理区分 = フリー
                 Call sub処理区分画面設定()
-            Case 6    '6.新規
-                mint処理区分 = 1
+            Case F新規    '6.新規
+                mint処理区分 = 新規
                 Call sub処理区分画面設定()
-            Case 7    '7.変更
-                mint処理区分 = 2
+            Case F変更    '7.変更
+                mint処理区分 = 変更
                 Call sub処理区分画面設定()
-            Case 8    '8.削除
-                mint処理区分 = 3
+            Case F削除    '8.削除
+                mint処理区分 = 削除
                 Call sub処理区分画面設定()
-            Case 9    '9.印刷
+            Case F出力    '9.印刷
                 Dim intI As Integer
                 Dim frmL As frmLBCNT_Out.mFrmLBCNT_OUT
                 frmL = New frmLBCNT_Out.mFrmLBCNT_OUT
@@ -308,19 +308,19 @@ Partial Public Class mFrmMT1226
 
     Select Case mint処理区分
 
-      Case 0  'フリー処理
+      Case フリー  'フリー処理
 
         Me.BackColor = gcolBフリー
         Me.lbl処理区分.ForeColor = gcolFフリー
         Me.lbl処理区分.Text = gstrフリー処理
 
-      Case 1  '新規処理
+      Case 新規  '新規処理
         Me.BackColor = gcolB新規
         Me.lbl処理区分.Text = gstr新規処理
 
         Me.lbl処理区分.ForeColor = gcolF新規
         Me.lbl処理区分.Text = gstr新規処理
-      Case 2  '変更処理
+      Case 変更  '変更処理
 
         Me.BackColor = gcolB変更
         Me.lbl処理区分.Text = gstr新規処理
@@ -330,7 +330,7 @@ Partial Public Class mFrmMT1226
         Me.mrsLBCNT.Enabled = True
 
 
-      Case 3 '削除処理
+      Case 削除 '削除処理
         Me.BackColor = gcolB削除
         Me.lbl処理区分.Text = gstr新規処理
 
@@ -341,7 +341,7 @@ Partial Public Class mFrmMT1226
         If txtラベルコード.Text <> Nothing Then
           Me.mrsLBCNT.Enabled = False
         End If
-      Case 4  '印字処理
+      Case 出力  '印字処理
         Me.BackColor = gcolB印字
         Me.lbl処理区分.Text = gstr印字処理
 
@@ -525,7 +525,7 @@ Partial Public Class mFrmMT1226
   Private Sub subラベルコード判定_Get(ByVal intCd As Integer)
     ' An existing code is accepted in free, change or delete mode. In new mode it is rejected as a
     ' duplicate.
-    If mint処理区分 = 0 Or mint処理区分 = 2 Or mint処理区分 = 3 Then
+    If mint処理区分 = フリー Or mint処理区分 = 変更 Or mint処理区分 = 削除 Then
 
       '***********************
       '内容表示
@@ -536,18 +536,18 @@ Partial Public Class mFrmMT1226
       '***********************
       '処理区分設定
       '***********************
-      If mint処理区分 = 0 Then
+      If mint処理区分 = フリー Then
         ' Free mode turns into change once an existing code is found. Delete mode stays delete.
-        mint処理区分 = 2
+        mint処理区分 = 変更
       End If
       Call sub処理区分画面設定()
-      Fkey(1) = False   '終了
-      Fkey(3) = True   'CLEAR
-      Fkey(5) = False   'set
-      Fkey(6) = False   'new
-      Fkey(7) = True   'change
-      Fkey(8) = True   'Delete
-      Fkey(9) = False   'print
+      Fkey(F終了) = False   '終了
+      Fkey(F中止) = True   'CLEAR
+      Fkey(Fフリー) = False   'set
+      Fkey(F新規) = False   'new
+      Fkey(F変更) = True   'change
+      Fkey(F削除) = True   'Delete
+      Fkey(F出力) = False   'print
       Fkey(Fヘルプ) = True   'ヘルプ
       Fkey(F検索) = False   '検索
       Fkey(F実行) = True   'OK
@@ -587,11 +587,11 @@ Partial Public Class mFrmMT1226
     '処理区分設定
     '***********************
 
-    If mint処理区分 = 0 Or mint処理区分 = 1 Then
+    If mint処理区分 = フリー Or mint処理区分 = 新規 Then
 
       Me.lblラベルコードコメント.Text = ""
 
-      mint処理区分 = 1
+      mint処理区分 = 新規
       Me.txtラベル名称.Text = mudt項目Data(3).mstrNewSet
       ' Defaults come from mstrNewSet and are converted with CDec or CInt. Non-numeric defaults
       ' throw here.
@@ -635,16 +635,16 @@ Partial Public Class mFrmMT1226
       Me.txt排出ｶｯﾄ.Text = Format(CInt(mudt項目Data(22).mstrNewSet.Trim), "0")
 
       Call sub処理区分画面設定()
-      Fkey(3) = True   'CLEAR
+      Fkey(F中止) = True   'CLEAR
       Fkey(Fヘルプ) = True   'ヘルプ
       Fkey(F実行) = True   'OK
 
-      Fkey(1) = False   '終了
-      Fkey(5) = False   'set
-      Fkey(6) = False   'new
-      Fkey(7) = False   'change
-      Fkey(8) = False   'Delete
-      Fkey(9) = False   'print
+      Fkey(F終了) = False   '終了
+      Fkey(Fフリー) = False   'set
+      Fkey(F新規) = False   'new
+      Fkey(F変更) = False   'change
+      Fkey(F削除) = False   'Delete
+      Fkey(F出力) = False   'print
 
       Fkey(F検索) = False   '検索
       Fkey(F担当) = False   '担当者

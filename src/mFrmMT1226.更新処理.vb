@@ -211,11 +211,11 @@ Partial Public Class mFrmMT1226
         If gblnIni実行chk = False Then
         Else
             '***************************************************************
-            If mint処理区分 = 1 Then    'insert処理
+            If mint処理区分 = 新規 Then    'insert処理
                 strTorokuMSG = "　新規登録処理　を実行してもいいですか？　"
-            ElseIf mint処理区分 = 2 Then    'update処理
+            ElseIf mint処理区分 = 変更 Then    'update処理
                 strTorokuMSG = "　変更登録処理　を実行してもいいですか？　"
-            ElseIf mint処理区分 = 3 Then    'delete処理
+            ElseIf mint処理区分 = 削除 Then    'delete処理
                 strTorokuMSG = "　削除処理　を実行してもいいですか？　"
             End If
 
@@ -242,7 +242,7 @@ Partial Public Class mFrmMT1226
             blnTourokuSonzai = gobjLbcnt.fncラベルコントロール_get
         End With
 
-        If mint処理区分 = 1 Then
+        If mint処理区分 = 新規 Then
             If blnTourokuSonzai = True Then
                 MsgBox("すでに登録されています。" & vbCrLf & vbCrLf & _
                        "メンテナンス中に他で登録されたと思われます。", MsgBoxStyle.OkOnly, "警告")
@@ -267,7 +267,7 @@ Partial Public Class mFrmMT1226
                     "メンテナンス中に他で削除されたと思われます。", MsgBoxStyle.OkOnly, "警告")
             blnTouroku = False
 
-        ElseIf mint処理区分 = 2 Then
+        ElseIf mint処理区分 = 変更 Then
             mrsLBCNT.AllowUserToAddMRows = True
 
             For mint変更登録 = 0 To UBound(mudtLBCNT_Taihi_Data)
@@ -295,11 +295,11 @@ Partial Public Class mFrmMT1226
         End If
 
         If blnTouroku = True Then
-            If mint処理区分 = 1 Then
+            If mint処理区分 = 新規 Then
                 CntFP.mcntFPstrMsg = "ラベルコード : " & mintCd & " を新規登録しました。"
-            ElseIf mint処理区分 = 2 Then
+            ElseIf mint処理区分 = 変更 Then
                 CntFP.mcntFPstrMsg = "ラベルコード : " & mintCd & " を変更登録しました。"
-            ElseIf mint処理区分 = 3 Then
+            ElseIf mint処理区分 = 削除 Then
                 CntFP.mcntFPstrMsg = "ラベルコード : " & mintCd & " を削除しました。"
             End If
             CntFP.cntsubFP_Disp(5)
@@ -334,16 +334,14 @@ Partial Public Class mFrmMT1226
             If mbln有効(7) = True Then .mudtLBCNT(0).mstrFUGO0 = txt０.Text.Trim
             If mbln有効(8) = True Then .mudtLBCNT(0).mstrFUGO1 = txt１.Text.Trim
             If mbln有効(9) = True Then .mudtLBCNT(0).mstrFUGO2 = txt２.Text.Trim
-            ' The F-key constants are used only for their numbers 10 to 13 and 17, which match the
-            ' input positions of txt３ to txt６ and txt縦サイ.
-            If mbln有効(Fヘルプ) = True Then .mudtLBCNT(0).mstrFUGO3 = txt３.Text.Trim
-            If mbln有効(F検索) = True Then .mudtLBCNT(0).mstrFUGO4 = txt４.Text.Trim
-            If mbln有効(F実行) = True Then .mudtLBCNT(0).mstrFUGO5 = txt５.Text.Trim
-            If mbln有効(F担当) = True Then .mudtLBCNT(0).mstrFUGO6 = txt６.Text.Trim
+            If mbln有効(10) = True Then .mudtLBCNT(0).mstrFUGO3 = txt３.Text.Trim
+            If mbln有効(11) = True Then .mudtLBCNT(0).mstrFUGO4 = txt４.Text.Trim
+            If mbln有効(12) = True Then .mudtLBCNT(0).mstrFUGO5 = txt５.Text.Trim
+            If mbln有効(13) = True Then .mudtLBCNT(0).mstrFUGO6 = txt６.Text.Trim
             If mbln有効(14) = True Then .mudtLBCNT(0).mstrFUGO7 = txt７.Text.Trim
             If mbln有効(15) = True Then .mudtLBCNT(0).mstrFUGO8 = txt８.Text.Trim
             If mbln有効(16) = True Then .mudtLBCNT(0).mstrFUGO9 = txt９.Text.Trim
-            If mbln有効(F設定) = True Then .mudtLBCNT(0).mintLSIZE = CInt(txt縦サイ.Text.Trim)
+            If mbln有効(17) = True Then .mudtLBCNT(0).mintLSIZE = CInt(txt縦サイ.Text.Trim)
             If mbln有効(18) = True Then .mudtLBCNT(0).mintLKIJYUN = CInt(txt基準位.Text.Trim)
             If mbln有効(19) = True Then .mudtLBCNT(0).mintLSYU1 = CInt(txt用紙種.Text.Trim)
             If mbln有効(20) = True Then .mudtLBCNT(0).mintLSYU2 = CInt(txtセン.Text.Trim)
@@ -470,12 +468,12 @@ Partial Public Class mFrmMT1226
         Dim i As Integer = 0
 
         Select Case mint処理区分
-            Case 1  '新規登録時
+            Case 新規  '新規登録時
                 ' On insert, every row is numbered again from its position, even if the operator
                 ' typed a number.
                 mrsLBCNT.AllowUserToAddMRows = True
                 mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LFILDNO").Value = mrsLBCNT.ActiveMRowIndex + 1
-            Case 2   '変更登録時
+            Case 変更   '変更登録時
                 mrsLBCNT.AllowUserToAddMRows = True '変更なしに追加された行及び削除された行の行インデックスを正常化
                 ' On update, an existing field number is kept. Only a blank one gets the
                 ' position-based number, so stored field numbers are not shifted.

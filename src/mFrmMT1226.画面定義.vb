@@ -150,17 +150,15 @@ Partial Public Class mFrmMT1226
 
         'F2ベルセット
         strWk = Split(mXml画面定義.Xml3, ",")
-        ' These constants equal the slot numbers 10, 11, 12 and 17. Changing one moves its
-        ' definition to another slot.
-        Call sub各項目定義変換処理(strWk, Fヘルプ)
+        Call sub各項目定義変換処理(strWk, 10)
 
         'F3基準設定
         strWk = Split(mXml画面定義.Xml4, ",")
-        Call sub各項目定義変換処理(strWk, F検索)
+        Call sub各項目定義変換処理(strWk, 11)
 
         'F4機器設定
         strWk = Split(mXml画面定義.Xml5, ",")
-        Call sub各項目定義変換処理(strWk, F実行)
+        Call sub各項目定義変換処理(strWk, 12)
 
         'F5イージ設定
         strWk = Split(mXml画面定義.Xml6, ",")
@@ -180,7 +178,7 @@ Partial Public Class mFrmMT1226
 
         '縦サイズ
         strWk = Split(mXml画面定義.Xml縦サイ, ",")
-        Call sub各項目定義変換処理(strWk, F設定)
+        Call sub各項目定義変換処理(strWk, 17)
 
         '基準位置
         strWk = Split(mXml画面定義.Xml基準位, ",")
