@@ -697,32 +697,30 @@ Partial Public Class mFrmMT1226
       '*******************
       'LBFLD main data
       '*******************
-      Dim ii As Integer = 0
-
       ' The header fields come from element 0 of the fetched array.
-      Me.txtラベル名称.Text = .mudtLBCNT(ii).mstrNM
-      Me.txtフラグ１.Text = Format(.mudtLBCNT(ii).mintLFLG1, "#0")
-      Me.txtフラグ２.Text = Format(.mudtLBCNT(ii).mintLFLG2, "#0")
-      Me.txtフラグ３.Text = Format(.mudtLBCNT(ii).mintLFLG3, "#0")
+      Me.txtラベル名称.Text = .mudtLBCNT(0).mstrNM
+      Me.txtフラグ１.Text = Format(.mudtLBCNT(0).mintLFLG1, "#0")
+      Me.txtフラグ２.Text = Format(.mudtLBCNT(0).mintLFLG2, "#0")
+      Me.txtフラグ３.Text = Format(.mudtLBCNT(0).mintLFLG3, "#0")
 
-      Me.txt０.Text = .mudtLBCNT(ii).mstrFUGO0
-      Me.txt１.Text = .mudtLBCNT(ii).mstrFUGO1
-      Me.txt２.Text = .mudtLBCNT(ii).mstrFUGO2
-      Me.txt３.Text = .mudtLBCNT(ii).mstrFUGO3
-      Me.txt４.Text = .mudtLBCNT(ii).mstrFUGO4
-      Me.txt５.Text = .mudtLBCNT(ii).mstrFUGO5
-      Me.txt６.Text = .mudtLBCNT(ii).mstrFUGO6
-      Me.txt７.Text = .mudtLBCNT(ii).mstrFUGO7
-      Me.txt８.Text = .mudtLBCNT(ii).mstrFUGO8
-      Me.txt９.Text = .mudtLBCNT(ii).mstrFUGO9
+      Me.txt０.Text = .mudtLBCNT(0).mstrFUGO0
+      Me.txt１.Text = .mudtLBCNT(0).mstrFUGO1
+      Me.txt２.Text = .mudtLBCNT(0).mstrFUGO2
+      Me.txt３.Text = .mudtLBCNT(0).mstrFUGO3
+      Me.txt４.Text = .mudtLBCNT(0).mstrFUGO4
+      Me.txt５.Text = .mudtLBCNT(0).mstrFUGO5
+      Me.txt６.Text = .mudtLBCNT(0).mstrFUGO6
+      Me.txt７.Text = .mudtLBCNT(0).mstrFUGO7
+      Me.txt８.Text = .mudtLBCNT(0).mstrFUGO8
+      Me.txt９.Text = .mudtLBCNT(0).mstrFUGO9
 
-      Me.txt縦サイ.Text = Format(.mudtLBCNT(ii).mintLSIZE, "##0")
-      Me.txt基準位.Text = Format(.mudtLBCNT(ii).mintLKIJYUN, "###0")
-      Me.txt用紙種.Text = Format(.mudtLBCNT(ii).mintLSYU1, "0")
-      Me.txtセン.Text = Format(.mudtLBCNT(ii).mintLSYU2, "0")
+      Me.txt縦サイ.Text = Format(.mudtLBCNT(0).mintLSIZE, "##0")
+      Me.txt基準位.Text = Format(.mudtLBCNT(0).mintLKIJYUN, "###0")
+      Me.txt用紙種.Text = Format(.mudtLBCNT(0).mintLSYU1, "0")
+      Me.txtセン.Text = Format(.mudtLBCNT(0).mintLSYU2, "0")
 
-      Me.txtｶｯﾄ動作.Text = Format(.mudtLBCNT(ii).mintLSYU3, "0")
-      Me.txt排出ｶｯﾄ.Text = Format(.mudtLBCNT(ii).mintLCAT, "0")
+      Me.txtｶｯﾄ動作.Text = Format(.mudtLBCNT(0).mintLSYU3, "0")
+      Me.txt排出ｶｯﾄ.Text = Format(.mudtLBCNT(0).mintLCAT, "0")
 
 
       'LBFLD sub data

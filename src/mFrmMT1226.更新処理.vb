@@ -91,7 +91,7 @@ Partial Public Class mFrmMT1226
         ' When the cancel flag is set, the check is skipped once. The flag is cleared at the end
         ' either way.
         If mblnChk_Cancel = False Then
-            Dim intJyoutai As Boolean
+            Dim blnJyoutai As Boolean
             Dim lngTANTO_CD As Long
 
             lngTANTO_CD = CntHP.mcntHP_NAME(8)
@@ -99,10 +99,10 @@ Partial Public Class mFrmMT1226
             With gobjTanto
                 .mintKAISYA = gintIni会社
                 .mlngCD = lngTANTO_CD
-                intJyoutai = .fncTANTO_Check
+                blnJyoutai = .fncTANTO_Check
             End With
 
-            If intJyoutai = True Then
+            If blnJyoutai = True Then
 
                 ' When blnCheck is False, the password step is skipped even if the operator has
                 ' one.
@@ -493,16 +493,16 @@ Partial Public Class mFrmMT1226
                 ' A row is dropped only when it has a field number, every numeric column reads "0"
                 ' and LDATA is empty.
                 If Not mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LFILDNO").Text = "" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LMOJI").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LTATE").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LYOKO").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LKAITEN").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LMOJIKAN").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LTATEBAI").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LYOKOBAI").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LBAR").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LCHECK").Text) = "0" _
-                   And CStr(mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LDATA").Text) = "" Then
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LMOJI").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LTATE").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LYOKO").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LKAITEN").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LMOJIKAN").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LTATEBAI").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LYOKOBAI").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LBAR").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LCHECK").Text = "0" _
+                   And mrsLBCNT.Item(mrsLBCNT.ActiveMRowIndex, "LDATA").Text = "" Then
                     mrsLBCNT.RemoveMRow(mrsLBCNT.ActiveMRowIndex, mrsLBCNT.ActiveMRowIndex) ' 新規登録時の空白行を削除する。
                     mrsLBCNT.MaxMRows = mrsLBCNT.MaxMRows - 1
                 End If

@@ -50,7 +50,7 @@ Partial Public Class mFrmMT1226
         NnsTxt = CType(sender, NnsTextBox.NnsTextBox)
         'モデルレス画面のためコントロールチェック用
         mconCONTROL = Me.ActiveControl
-        index = CType(CType(sender, NnsTextBox.NnsTextBox).Tag, Integer)
+        index = CType(NnsTxt.Tag, Integer)
         ' The restriction rule is chosen by the definition's own tag number, not by the slot
         ' number held in Tag.
         intNo = mudt項目Data(index).mintTag
@@ -65,7 +65,7 @@ Partial Public Class mFrmMT1226
     Private Sub sub入力制限(ByVal NnsTxt As NnsTextBox.NnsTextBox, ByVal intNo As Integer)
         ' Shift_JIS stores a half-width character in 1 byte and a full-width one in 2. For
         ' example, "5" is 1 byte and passes, while "５" or "55" is 2 bytes and is cleared.
-        Dim lngLength As Long = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(CType(NnsTxt, TextBox).Text)
+        Dim lngLength As Long = Shift_JIS.GetByteCount(NnsTxt.Text)
 
         '指定されたバイト数以上だった時にアラートを表示します。
 
@@ -74,9 +74,9 @@ Partial Public Class mFrmMT1226
         Select Case intNo
             Case 7 To 16
                 '数字項目
-                If lngLength >= (2) Then
+                If lngLength >= 2 Then
                     MsgBox(" 入力は半角文字です。")
-                    CType(NnsTxt, TextBox).Text = ""
+                    NnsTxt.Text = ""
                     ' Leave fires as focus moves on, so stepping backward returns the user toward
                     ' the field just cleared.
                     Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -209,7 +209,7 @@ Partial Public Class mFrmMT1226
         For intJ = 0 To mintMax_項目
             ' strData needs at least 14 items, and items 1 to 10 must be numeric. Otherwise an
             ' exception ends the load.
-            mudt項目Data(intI).mstrName = CType(strData(0), String)                                   '項目名
+            mudt項目Data(intI).mstrName = strData(0)                                   '項目名
             mudt項目Data(intI).mintLevel = CType(strData(1), Integer)                                 'レベル
             mudt項目Data(intI).mintTag = CType(strData(2), Integer)                                   'タグ
             mudt項目Data(intI).mintLine = CType(strData(3), Integer)                                  '印刷行位置
@@ -220,10 +220,10 @@ Partial Public Class mFrmMT1226
             mudt項目Data(intI).mintIndex = CType(strData(8), Integer)                                 'ｲﾝﾃﾞｯｸｽ
             mudt項目Data(intI).mintTabStop = CType(strData(9), Integer)                               'タブストップ
             mudt項目Data(intI).mintHome = CType(strData(10), Integer)                                  'Ｆ項目
-            mudt項目Data(intI).mstrNewSet = CType(strData(11), String)                                 'NewSet
+            mudt項目Data(intI).mstrNewSet = strData(11)                                 'NewSet
             ' This is the help text shown in lblMemo1 when the field gets focus.
-            mudt項目Data(intI).mstrMemo1 = CType(strData(12), String)                                  'Memo
-            mudt項目Data(intI).mstrMemo2 = CType(strData(13), String)                                  'Memo
+            mudt項目Data(intI).mstrMemo1 = strData(12)                                  'Memo
+            mudt項目Data(intI).mstrMemo2 = strData(13)                                  'Memo
         Next
     End Sub
 End Class
