@@ -63,7 +63,7 @@ Partial Class mFrmMT1226
         '
         Me.lblラベル名称.BackColor = System.Drawing.Color.Transparent
         Me.lblラベル名称.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblラベル名称.Location = New System.Drawing.Point(F検索, 126)
+        Me.lblラベル名称.Location = New System.Drawing.Point(11, 126)
         Me.lblラベル名称.Name = "lblラベル名称"
         Me.lblラベル名称.Size = New System.Drawing.Size(144, 22)
         Me.lblラベル名称.TabIndex = 0
@@ -111,7 +111,7 @@ Partial Class mFrmMT1226
         '
         Me.lblラベルコード.BackColor = System.Drawing.Color.Transparent
         Me.lblラベルコード.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblラベルコード.Location = New System.Drawing.Point(F検索, 97)
+        Me.lblラベルコード.Location = New System.Drawing.Point(11, 97)
         Me.lblラベルコード.Name = "lblラベルコード"
         Me.lblラベルコード.Size = New System.Drawing.Size(144, 22)
         Me.lblラベルコード.TabIndex = 56
@@ -132,7 +132,7 @@ Partial Class mFrmMT1226
         '
         Me.lblフラグ１.BackColor = System.Drawing.Color.Transparent
         Me.lblフラグ１.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblフラグ１.Location = New System.Drawing.Point(F検索, 163)
+        Me.lblフラグ１.Location = New System.Drawing.Point(11, 163)
         Me.lblフラグ１.Name = "lblフラグ１"
         Me.lblフラグ１.Size = New System.Drawing.Size(144, 22)
         Me.lblフラグ１.TabIndex = 57
@@ -287,7 +287,7 @@ Partial Class mFrmMT1226
         '
         Me.lbl縦サイ.BackColor = System.Drawing.Color.Transparent
         Me.lbl縦サイ.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lbl縦サイ.Location = New System.Drawing.Point(F検索, 186)
+        Me.lbl縦サイ.Location = New System.Drawing.Point(11, 186)
         Me.lbl縦サイ.Name = "lbl縦サイ"
         Me.lbl縦サイ.Size = New System.Drawing.Size(144, 22)
         Me.lbl縦サイ.TabIndex = 84
@@ -298,7 +298,7 @@ Partial Class mFrmMT1226
         '
         Me.lbl基準位.BackColor = System.Drawing.Color.Transparent
         Me.lbl基準位.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lbl基準位.Location = New System.Drawing.Point(F検索, 210)
+        Me.lbl基準位.Location = New System.Drawing.Point(11, 210)
         Me.lbl基準位.Name = "lbl基準位"
         Me.lbl基準位.Size = New System.Drawing.Size(144, 22)
         Me.lbl基準位.TabIndex = 85
@@ -525,7 +525,7 @@ Partial Class mFrmMT1226
         Me.txt縦サイ.NnsSelAll = True
         Me.txt縦サイ.Nnsﾏｲﾅｽ = False
         Me.txt縦サイ.Size = New System.Drawing.Size(38, 22)
-        Me.txt縦サイ.TabIndex = F設定
+        Me.txt縦サイ.TabIndex = 17
         Me.txt縦サイ.Tag = "17"
         Me.txt縦サイ.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -630,7 +630,7 @@ Partial Class mFrmMT1226
         Me.txt６.NnsSelAll = True
         Me.txt６.Nnsﾏｲﾅｽ = False
         Me.txt６.Size = New System.Drawing.Size(24, 22)
-        Me.txt６.TabIndex = F担当
+        Me.txt６.TabIndex = 13
         Me.txt６.Tag = "13"
         '
         'txt５
@@ -656,7 +656,7 @@ Partial Class mFrmMT1226
         Me.txt５.NnsSelAll = True
         Me.txt５.Nnsﾏｲﾅｽ = False
         Me.txt５.Size = New System.Drawing.Size(24, 22)
-        Me.txt５.TabIndex = F実行
+        Me.txt５.TabIndex = 12
         Me.txt５.Tag = "12"
         '
         'txt４
@@ -682,7 +682,7 @@ Partial Class mFrmMT1226
         Me.txt４.NnsSelAll = True
         Me.txt４.Nnsﾏｲﾅｽ = False
         Me.txt４.Size = New System.Drawing.Size(24, 22)
-        Me.txt４.TabIndex = F検索
+        Me.txt４.TabIndex = 11
         Me.txt４.Tag = "11"
         '
         'txt３
@@ -708,7 +708,7 @@ Partial Class mFrmMT1226
         Me.txt３.NnsSelAll = True
         Me.txt３.Nnsﾏｲﾅｽ = False
         Me.txt３.Size = New System.Drawing.Size(24, 22)
-        Me.txt３.TabIndex = Fヘルプ
+        Me.txt３.TabIndex = 10
         Me.txt３.Tag = "10"
         '
         'txt２
