@@ -65,7 +65,7 @@ Public Class FrmMT1226_ヘルプ
         End Select
     End Sub
 
-    Private Sub FrmMT1226_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub FrmMT1226_ヘルプ_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 
     End Sub
 

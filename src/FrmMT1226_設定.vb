@@ -69,7 +69,7 @@ Public Class FrmMT1226_設定
         End Select
     End Sub
 
-    Private Sub FrmMT1226_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub FrmMT1226_設定_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 
     End Sub
 
